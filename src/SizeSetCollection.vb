@@ -1,0 +1,3 @@
+Public Class SizeSetCollection
+    Inherits draritro.cmnlib.SizeSetCollectionBase
+End Class
