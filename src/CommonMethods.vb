@@ -106,4 +106,37 @@ Public Class CommonMethods
 
 	End Sub
 
+	''' <summary>
+	''' 追加された機能の登録情報を読む。ファイルがないか読めなければ何も登録されていない。
+	''' </summary>
+	Public Shared Function LoadRegistInfo() As RegistInfo
+
+		Dim appDataFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+
+		Try
+			Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(RegistInfo))
+			Using fs As New System.IO.FileStream(appDataFolder & "\trimde\RegistInfo.xml", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+				Return CType(serializer.Deserialize(fs), RegistInfo)
+			End Using
+		Catch ex As Exception
+			Return New RegistInfo
+		End Try
+
+	End Function
+
+	Public Shared Sub SaveRegistInfo(ByVal registInfo As RegistInfo)
+
+		Dim appDataFolder As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
+		Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(RegistInfo))
+
+		If Not System.IO.Directory.Exists(appDataFolder & "\trimde") Then
+			System.IO.Directory.CreateDirectory(appDataFolder & "\trimde")
+		End If
+
+		Using fs As New System.IO.FileStream(appDataFolder & "\trimde\RegistInfo.xml", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+			serializer.Serialize(fs, registInfo)
+		End Using
+
+	End Sub
+
 End Class
