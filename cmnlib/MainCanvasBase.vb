@@ -75,7 +75,7 @@ Public Class MainCanvasBase
 	Public Sub OpenImage(ByVal fileName As String)
 		Using fs As New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read), img As Image = Image.FromStream(fs)
 			_scale = Math.Min(pbxMain.ClientSize.Width / img.Width, pbxMain.ClientSize.Height / img.Height)
-			PropertyItems = img.PropertyItems
+			PropertyItems = Array.FindAll(img.PropertyItems, AddressOf CanCopy)
 			SetImage(New Bitmap(img))
 		End Using
 		cond = DragCondition.DragNone
@@ -86,6 +86,20 @@ Public Class MainCanvasBase
 		RedoClear()
 		pbxMain.Invalidate()
 	End Sub
+
+	''' <summary>
+	''' 新しい Bitmap に付けられる項目か。Mono の libgdiplus はメモリ上の Bitmap に付けられない。
+	''' </summary>
+	Private Shared Function CanCopy(ByVal item As Imaging.PropertyItem) As Boolean
+		Using probe As New Bitmap(1, 1)
+			Try
+				probe.SetPropertyItem(item)
+				Return True
+			Catch ex As Exception
+				Return False
+			End Try
+		End Using
+	End Function
 
 	Private Sub SetImage(ByVal bmp As Bitmap)
 		_inputBitmap = bmp

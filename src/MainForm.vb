@@ -63,12 +63,15 @@ Public Class MainForm
     Private Sub mnuOpen_Click(sender As Object, e As EventArgs) Handles mnuOpen.Click
         If OpenFileDialog1.ShowDialog(Me) <> DialogResult.OK Then Return
         Try
-            MainCanvas.OpenImage(OpenFileDialog1.FileName)
+            OpenPicture(OpenFileDialog1.FileName)
         Catch ex As Exception
             MsgBox("画像を開けませんでした。" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, AppTitle)
-            Return
         End Try
-        m_fileName = OpenFileDialog1.FileName
+    End Sub
+
+    Friend Sub OpenPicture(ByVal fileName As String)
+        MainCanvas.OpenImage(fileName)
+        m_fileName = fileName
         Me.Text = AppTitle & " - " & IO.Path.GetFileName(m_fileName)
         picPreview.Image = Nothing
         mnuSave.Enabled = False

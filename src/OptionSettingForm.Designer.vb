@@ -439,7 +439,6 @@ Partial Class OptionSettingForm
         Me.nudQuality.Size = New System.Drawing.Size(48, 23)
         Me.nudQuality.TabIndex = 3
         Me.nudQuality.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.nudQuality.Value = New Decimal(New Integer() {95, 0, 0, 0})
         '
         'Label26
         '
@@ -470,6 +469,7 @@ Partial Class OptionSettingForm
         Me.tkbQuality.TabIndex = 2
         Me.tkbQuality.TickFrequency = 5
         Me.tkbQuality.Value = 95
+        Me.nudQuality.Value = New Decimal(New Integer() {95, 0, 0, 0})
         '
         'OptionSettingForm
         '
