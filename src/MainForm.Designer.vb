@@ -153,13 +153,13 @@ Partial Class MainForm
         '
         Me.mnuCenterLineH.CheckOnClick = True
         Me.mnuCenterLineH.Name = "mnuCenterLineH"
-        Me.mnuCenterLineH.Text = "中央ライン(水平)(&C)"
+        Me.mnuCenterLineH.Text = "左右の中央ライン(&C)"
         '
         'mnuCenterLineV
         '
         Me.mnuCenterLineV.CheckOnClick = True
         Me.mnuCenterLineV.Name = "mnuCenterLineV"
-        Me.mnuCenterLineV.Text = "中央ライン(垂直)(&L)"
+        Me.mnuCenterLineV.Text = "上下の中央ライン(&L)"
         '
         'mnuSetting
         '
@@ -200,6 +200,7 @@ Partial Class MainForm
         '
         'StatusStrip1
         '
+        Me.StatusStrip1.AutoSize = False
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblStatus})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 639)
         Me.StatusStrip1.Name = "StatusStrip1"

@@ -3,9 +3,12 @@ Partial Class SizeAddForm
     Inherits System.Windows.Forms.Form
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    'SizeSelector は閉じたフォームを Dispose しない。Mono ではファイナライザーからの Form.Dispose(False) が
+    '終了時に落ちるので、ファイナライザーからは何もしない。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing AndAlso components IsNot Nothing Then
+        If Not disposing Then Return
+        If components IsNot Nothing Then
             components.Dispose()
         End If
         MyBase.Dispose(disposing)
