@@ -198,8 +198,10 @@ Public Class MainFormTests
 
     <Test>
     Public Sub SettingsAreKeptFromOneRunToTheNext()
+        ' The program's own shutdown saves them.
         Form.mnuCenterLineV.PerformClick()
-        Settings.Save()
+        Dim app As Object = draritro.trimde.My.MyProject.Application
+        app.GetType().GetMethod("OnShutdown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
         Settings.CenterLineV = False
         Settings.Reload()
         Assert.That(Settings.CenterLineV, [Is].True)
