@@ -57,7 +57,6 @@ Public Class MainCanvasBase
 		Public EPoint As Point
 		Public Cond As DragCondition
 		Public Image As Bitmap
-		Public RotateFlip As RotateFlipType
 	End Class
 
 	Private _undoStack As New Stack(Of UndoEntry)
@@ -277,15 +276,16 @@ Public Class MainCanvasBase
 
 #Region "元に戻す・やり直し"
 	''' <summary>
-	''' 変更前の状態（枠、keepImage なら画像も）を記録する。rotateFlip は画像を保存しない回転・反転の操作。
+	''' 変更前の状態（枠、keepImage なら画像も）を記録する。画像を変える操作は画像ごと記録するので、
+	''' rotateFlip（呼び出し元はいつも RotateNoneFlipNone）は使わない。
 	''' </summary>
 	Public Sub InsertUndoStack(ByVal text As String, ByVal keepImage As Boolean, ByVal rotateFlip As RotateFlipType)
-		_undoStack.Push(CurrentState(text, keepImage, rotateFlip))
+		_undoStack.Push(CurrentState(text, keepImage))
 		RedoClear()
 	End Sub
 
-	Private Function CurrentState(ByVal text As String, ByVal keepImage As Boolean, ByVal rotateFlip As RotateFlipType) As UndoEntry
-		Dim entry As New UndoEntry With {.Text = text, .SPoint = sPoint, .EPoint = ePoint, .Cond = cond, .RotateFlip = rotateFlip}
+	Private Function CurrentState(ByVal text As String, ByVal keepImage As Boolean) As UndoEntry
+		Dim entry As New UndoEntry With {.Text = text, .SPoint = sPoint, .EPoint = ePoint, .Cond = cond}
 		If keepImage Then entry.Image = CType(_inputBitmap.Clone(), Bitmap)
 		Return entry
 	End Function
@@ -293,38 +293,26 @@ Public Class MainCanvasBase
 	Public Sub Undo()
 		If _undoStack.Count = 0 Then Return
 		Dim entry As UndoEntry = _undoStack.Pop()
-		_redoStack.Push(CurrentState(entry.Text, Not IsNothing(entry.Image), entry.RotateFlip))
-		' 90 度と 270 度の回転は互いに逆。ほかの回転・反転はそれ自身が逆になる。
-		Dim inverse As RotateFlipType = entry.RotateFlip
-		If inverse = RotateFlipType.Rotate90FlipNone Then
-			inverse = RotateFlipType.Rotate270FlipNone
-		ElseIf inverse = RotateFlipType.Rotate270FlipNone Then
-			inverse = RotateFlipType.Rotate90FlipNone
-		End If
-		Restore(entry, inverse)
+		_redoStack.Push(CurrentState(entry.Text, Not IsNothing(entry.Image)))
+		Restore(entry)
 	End Sub
 
 	Public Sub Redo()
 		If _redoStack.Count = 0 Then Return
 		Dim entry As UndoEntry = _redoStack.Pop()
-		_undoStack.Push(CurrentState(entry.Text, Not IsNothing(entry.Image), entry.RotateFlip))
-		Restore(entry, entry.RotateFlip)
+		_undoStack.Push(CurrentState(entry.Text, Not IsNothing(entry.Image)))
+		Restore(entry)
 	End Sub
 
 	Public Sub RedoClear()
 		_redoStack.Clear()
 	End Sub
 
-	Private Sub Restore(ByVal entry As UndoEntry, ByVal rotateFlip As RotateFlipType)
+	Private Sub Restore(ByVal entry As UndoEntry)
 		sPoint = entry.SPoint
 		ePoint = entry.EPoint
 		cond = entry.Cond
-		If Not IsNothing(entry.Image) Then
-			SetImage(entry.Image)
-		ElseIf rotateFlip <> RotateFlipType.RotateNoneFlipNone Then
-			_inputBitmap.RotateFlip(rotateFlip)
-			SetImage(_inputBitmap)
-		End If
+		If Not IsNothing(entry.Image) Then SetImage(entry.Image)
 		pbxMain.Invalidate()
 		If Not IsNothing(PreviewPictureBox) Then PreviewPictureBox.Image = PreviewImage()
 	End Sub

@@ -158,17 +158,15 @@ Public Class MainForm
         MainCanvas.Invalidate(True)
     End Sub
 
-    Private Sub mnuTiltH_Click(sender As Object, e As EventArgs) Handles mnuTiltH.Click
-        MainCanvas.cond = cmnlib.DragCondition.ContextualMenuRollTrimmingHorizontal
+    Private Sub mnuTilt_Click(sender As Object, e As EventArgs) Handles mnuTiltH.Click, mnuTiltV.Click
+        If sender Is mnuTiltH Then
+            MainCanvas.cond = cmnlib.DragCondition.ContextualMenuRollTrimmingHorizontal
+            StatusMessage("[傾き補正(水平)] 始点を決定してください。", False)
+        Else
+            MainCanvas.cond = cmnlib.DragCondition.ContextualMenuRollTrimmingVertical
+            StatusMessage("[傾き補正(垂直)] 始点を決定してください。", False)
+        End If
         MainCanvas.clickCond = cmnlib.ClickCondition.Tilt1st
-        StatusMessage("[傾き補正(水平)] 始点を決定してください。", False)
-        MainCanvas.Invalidate(True)
-    End Sub
-
-    Private Sub mnuTiltV_Click(sender As Object, e As EventArgs) Handles mnuTiltV.Click
-        MainCanvas.cond = cmnlib.DragCondition.ContextualMenuRollTrimmingVertical
-        MainCanvas.clickCond = cmnlib.ClickCondition.Tilt1st
-        StatusMessage("[傾き補正(垂直)] 始点を決定してください。", False)
         MainCanvas.Invalidate(True)
     End Sub
 
