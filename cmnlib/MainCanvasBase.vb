@@ -219,13 +219,13 @@ Public Class MainCanvasBase
 		p2 = New Point(r.Right, r.Bottom)
 	End Sub
 
-	Private ReadOnly Property LimitWidth() As Integer
+	Protected ReadOnly Property LimitWidth() As Integer
 		Get
 			Return CInt(_inputBitmap.Width * _scale)
 		End Get
 	End Property
 
-	Private ReadOnly Property LimitHeight() As Integer
+	Protected ReadOnly Property LimitHeight() As Integer
 		Get
 			Return CInt(_inputBitmap.Height * _scale)
 		End Get

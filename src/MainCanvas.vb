@@ -224,10 +224,10 @@ Public Class MainCanvas
                         sPoint = New Point(xCenter - xoffset, yHead - voffset)
                         ePoint = New Point(xCenter + xoffset, yHead - voffset + faceSize)
 
-                        ' The bounds check uses the picture box size, not the bitmap size. With
+                        ' The bounds check uses the picture as shown, as the moving limit does. With
                         ' MovingLimit the attempt is undone; otherwise the frame is kept even
                         ' though it sticks out.
-                        If sPoint.X < 0 OrElse sPoint.Y < 0 OrElse ePoint.X > pbxMain.Width OrElse ePoint.Y > pbxMain.Height Then
+                        If sPoint.X < 0 OrElse sPoint.Y < 0 OrElse ePoint.X > LimitWidth OrElse ePoint.Y > LimitHeight Then
                             If MovingLimit = True Then
                                 MsgBox("選択される範囲が画像の外側にはみ出しているため、オートトリミングが適用できませんでした。", MsgBoxStyle.Exclamation, MainForm.AppTitle)
                                 ' cond is still set to DragOK after the undo, so the earlier frame
@@ -359,15 +359,15 @@ Public Class MainCanvas
             End If
 
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-            ' A right click cancels only after confirmation. The existing frame is kept and
-            ' reported as the current selection.
+            ' A right click cancels only after confirmation. The existing frame is kept and,
+            ' if there is one, reported as the current selection.
             If cond = cmnlib.DragCondition.ContextualMenuAutoTrimming Then
                 ' 処理を中断する
                 If MessageBox.Show("処理を中断してもよろしいですか？", "オートトリミング", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
                     MainForm.StatusMessage("[オートトリミング] 処理を中断しました。", True)
                     clickCond = cmnlib.ClickCondition.ClickNone
                     cond = cmnlib.DragCondition.DragOK
-                    RaiseEvent SelectedRegionCreated()
+                    If sPoint <> ePoint Then RaiseEvent SelectedRegionCreated()
                     ' 再描画
                     pbxMain.Invalidate()
                 End If
@@ -377,7 +377,7 @@ Public Class MainCanvas
                     MainForm.StatusMessage("[傾き補正(水平)] 処理を中断しました。", True)
                     clickCond = cmnlib.ClickCondition.ClickNone
                     cond = cmnlib.DragCondition.DragOK
-                    RaiseEvent SelectedRegionCreated()
+                    If sPoint <> ePoint Then RaiseEvent SelectedRegionCreated()
                     ' 再描画
                     pbxMain.Invalidate()
                 End If
@@ -387,7 +387,7 @@ Public Class MainCanvas
                     MainForm.StatusMessage("[傾き補正(垂直)] 処理を中断しました。", True)
                     clickCond = cmnlib.ClickCondition.ClickNone
                     cond = cmnlib.DragCondition.DragOK
-                    RaiseEvent SelectedRegionCreated()
+                    If sPoint <> ePoint Then RaiseEvent SelectedRegionCreated()
                     ' 再描画
                     pbxMain.Invalidate()
                 End If

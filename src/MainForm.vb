@@ -33,6 +33,20 @@ Public Class MainForm
         mnuCenterLineH.Checked = My.Settings.CenterLineH
         mnuCenterLineV.Checked = My.Settings.CenterLineV
         ApplySettings()
+        Me.Bounds = New Rectangle(My.Settings.WindowLeft, My.Settings.WindowTop, My.Settings.WindowWidth, My.Settings.WindowHeight)
+        Me.WindowState = My.Settings.WindowState
+    End Sub
+
+    ''' <summary>
+    ''' 窓の状態と位置・大きさ（最大化のときは元の大きさ）を残す。最小化のときは状態を変えない。
+    ''' </summary>
+    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        Dim r As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+        If Me.WindowState <> FormWindowState.Minimized Then My.Settings.WindowState = Me.WindowState
+        My.Settings.WindowLeft = r.Left
+        My.Settings.WindowTop = r.Top
+        My.Settings.WindowWidth = r.Width
+        My.Settings.WindowHeight = r.Height
     End Sub
 
     Private Sub MainForm_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
@@ -141,10 +155,12 @@ Public Class MainForm
 
     Private Sub mnuUndo_Click(sender As Object, e As EventArgs) Handles mnuUndo.Click
         MainCanvas.Undo()
+        mnuSave.Enabled = picPreview.Image IsNot Nothing
     End Sub
 
     Private Sub mnuRedo_Click(sender As Object, e As EventArgs) Handles mnuRedo.Click
         MainCanvas.Redo()
+        mnuSave.Enabled = picPreview.Image IsNot Nothing
     End Sub
 #End Region
 
@@ -180,8 +196,7 @@ Public Class MainForm
     End Sub
 
     Private Sub mnuCenterLine_CheckedChanged(sender As Object, e As EventArgs) Handles mnuCenterLineH.CheckedChanged, mnuCenterLineV.CheckedChanged
-        My.Settings.CenterLineH = mnuCenterLineH.Checked
-        My.Settings.CenterLineV = mnuCenterLineV.Checked
+        If sender Is mnuCenterLineH Then My.Settings.CenterLineH = mnuCenterLineH.Checked Else My.Settings.CenterLineV = mnuCenterLineV.Checked
         ApplySettings()
     End Sub
 

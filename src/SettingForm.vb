@@ -28,9 +28,10 @@ Public Class SettingForm
         ' update the text boxes.
         Try
             SizeSelector1.LoadSizeSet(orgSettings.PhotoSizeSet.Name)
-            cbxFixedSize.Checked = orgSettings.FixedSizeFlag
             ' True means the width is fixed, False means the height.
             rdbFixedWidth.Checked = orgSettings.FixedSizeDirection
+            rdbFixedHeight.Checked = Not orgSettings.FixedSizeDirection
+            cbxFixedSize.Checked = orgSettings.FixedSizeFlag
             tbxFixedWidth.Text = orgSettings.FixedSizeWidth.ToString
             tbxFixedHeight.Text = orgSettings.FixedSizeHeight.ToString
 

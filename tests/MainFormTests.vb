@@ -87,6 +87,16 @@ Public Class MainFormTests
     Public Sub CreateImageWithoutAFrameTellsToSelectOne()
         OpenPicture(40, 30)
         Assert.That(Function() Canvas.CreateImage, Throws.Exception.With.Message.Contains("選択範囲"))
+        ' nor is saving offered, also after a cancelled auto trimming or an undone frame
+        Form.mnuAutoTrim.PerformClick()
+        OnMessageBox()
+        Click(20, 20, MouseButtons.Right)
+        Assert.That(Form.mnuSave.Enabled, [Is].False)
+        Drag(5, 5, 20, 20)
+        Assert.That(Form.mnuSave.Enabled, [Is].True)
+        Form.mnuEdit.ShowDropDown()
+        Form.mnuUndo.PerformClick()
+        Assert.That(Form.mnuSave.Enabled, [Is].False)
     End Sub
 
     <Test>
@@ -114,10 +124,19 @@ Public Class MainFormTests
                                      Dim list As ListView = f.SizeSelector1.ListView1
                                      list.FindItemWithText("スクエア").Selected = True
                                      f.cbxFixedSize.Checked = True
-                                     f.tbxFixedWidth.Text = "500"
+                                     f.rdbFixedHeight.Checked = True
+                                     f.tbxFixedHeight.Text = "500"
                                      f.btnOK.PerformClick()
                                  End Sub)
         Form.mnuSettingRatio.PerformClick()
+        ' reopened, the stored direction is chosen and only its box can be typed in
+        Dim shown As Boolean() = Nothing
+        OnDialog(Of SettingForm)(Sub(f)
+                                     shown = {f.rdbFixedHeight.Checked, f.tbxFixedHeight.Enabled, f.tbxFixedWidth.Enabled}
+                                     f.btnCancel.PerformClick()
+                                 End Sub)
+        Form.mnuSettingRatio.PerformClick()
+        Assert.That(shown, [Is].EqualTo({True, True, False}))
         Assert.That(Canvas.Settings.PhotoSizeSet.Name, [Is].EqualTo("スクエア"))
         OpenPicture(400, 300)
         Drag(10, 10, 70, 50)
@@ -126,7 +145,8 @@ Public Class MainFormTests
         Assert.That(saved.PhotoSizeSet.Name, [Is].EqualTo("スクエア"))
         Assert.That(saved.PhotoSize, [Is].EqualTo(New Size(1, 1)))
         Assert.That(saved.FixedSizeFlag, [Is].True)
-        Assert.That(saved.FixedSizeWidth, [Is].EqualTo(500))
+        Assert.That(saved.FixedSizeDirection, [Is].False)
+        Assert.That(saved.FixedSizeHeight, [Is].EqualTo(500))
     End Sub
 
     <Test>
@@ -198,15 +218,25 @@ Public Class MainFormTests
 
     <Test>
     Public Sub SettingsAreKeptFromOneRunToTheNext()
-        ' The program's own shutdown saves them.
+        ' The program's own closing and shutdown save them, and its start takes them up again.
+        Dim original As Rectangle = Form.Bounds
+        Form.Bounds = New Rectangle(50, 60, 900, 650)
+        Form.mnuCenterLineH.PerformClick()
         Form.mnuCenterLineV.PerformClick()
+        Form.GetType().GetMethod("OnFormClosing", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, {New FormClosingEventArgs(CloseReason.UserClosing, False)})
         Dim app As Object = draritro.trimde.My.MyProject.Application
         app.GetType().GetMethod("OnShutdown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
-        Settings.CenterLineV = False
-        Settings.Reload()
-        Assert.That(Settings.CenterLineV, [Is].True)
+        Form.mnuCenterLineH.PerformClick()
         Form.mnuCenterLineV.PerformClick()
-        Settings.Save()
+        Form.Bounds = original
+        Settings.Reload()
+        Form.GetType().GetMethod("OnLoad", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Form, {EventArgs.Empty})
+        Assert.That({Form.mnuCenterLineH.Checked, Form.mnuCenterLineV.Checked}, [Is].EqualTo({True, True}))
+        Assert.That(Form.Bounds, [Is].EqualTo(New Rectangle(50, 60, 900, 650)))
+        Form.mnuCenterLineH.PerformClick()
+        Form.mnuCenterLineV.PerformClick()
+        Form.Bounds = original
+        Settings.Reset()
     End Sub
 
 End Class
