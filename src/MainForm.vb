@@ -38,7 +38,7 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' 窓の状態と位置・大きさ（最大化のときは元の大きさ）を残す。最小化のときは状態を変えない。
+    ''' ウィンドウの状態と位置・大きさ（最大化のときは元の大きさ）を残す。最小化のときは状態を変えない。
     ''' </summary>
     Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim r As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
