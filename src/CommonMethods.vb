@@ -29,10 +29,9 @@ Public Class CommonMethods
 			' SizeSet is passed as an extra type so the items can be read back. SavePhotoSize
 			' builds the serializer the same way, and the two must stay in step.
 			Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(SizeSetCollection), New Type() {GetType(SizeSet)})
-			Dim fs As New System.IO.FileStream(appDataFolder & "\trimde\PhotoSize.xml", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-			tmpPhotoSize = CType(serializer.Deserialize(fs), SizeSetCollection)
-
-			fs.Close()
+			Using fs As New System.IO.FileStream(appDataFolder & "\trimde\PhotoSize.xml", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+				tmpPhotoSize = CType(serializer.Deserialize(fs), SizeSetCollection)
+			End Using
 			' Only a missing file falls back to the presets. A read or parse error goes on to the
 			' caller.
 			Return tmpPhotoSize
@@ -54,9 +53,9 @@ Public Class CommonMethods
 
 		' FileMode.Create cuts an existing file to zero length, so a shorter list leaves no old
 		' XML behind.
-		Dim fs As New System.IO.FileStream(appDataFolder & "\trimde\PhotoSize.xml", System.IO.FileMode.Create, System.IO.FileAccess.Write)
-		serializer.Serialize(fs, photoSize)
-		fs.Close()
+		Using fs As New System.IO.FileStream(appDataFolder & "\trimde\PhotoSize.xml", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+			serializer.Serialize(fs, photoSize)
+		End Using
 
 	End Sub
 
@@ -71,10 +70,9 @@ Public Class CommonMethods
 
 				Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(Settings))
 
-				Dim fs As New System.IO.FileStream(appDataFolder & "\trimde\DefaultSettings.xml", System.IO.FileMode.Open, System.IO.FileAccess.Read)
-				tmpDef = CType(serializer.Deserialize(fs), Settings)
-
-				fs.Close()
+				Using fs As New System.IO.FileStream(appDataFolder & "\trimde\DefaultSettings.xml", System.IO.FileMode.Open, System.IO.FileAccess.Read)
+					tmpDef = CType(serializer.Deserialize(fs), Settings)
+				End Using
 				Return tmpDef
 
 			Else
@@ -100,9 +98,9 @@ Public Class CommonMethods
 			System.IO.Directory.CreateDirectory(appDataFolder & "\trimde")
 		End If
 
-		Dim fs As New System.IO.FileStream(appDataFolder & "\trimde\DefaultSettings.xml", System.IO.FileMode.Create, System.IO.FileAccess.Write)
-		serializer.Serialize(fs, settings)
-		fs.Close()
+		Using fs As New System.IO.FileStream(appDataFolder & "\trimde\DefaultSettings.xml", System.IO.FileMode.Create, System.IO.FileAccess.Write)
+			serializer.Serialize(fs, settings)
+		End Using
 
 	End Sub
 

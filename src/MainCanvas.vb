@@ -125,6 +125,9 @@ Public Class MainCanvas
                     graph = Graphics.FromImage(reImage)
                     graph.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.High
                     graph.DrawImage(dstImage, 0, 0, imgWidth, imgHeight)
+                    graph.Dispose()
+                    dstGraphic.Dispose()
+                    dstImage.Dispose()
 
                     ' ----------------- EXIF保存 ----------------- 
                     If IsNothing(MyBase.PropertyItems) = False Then
@@ -353,6 +356,7 @@ Public Class MainCanvas
                         MyBase.PreviewPictureBox.Image = MyBase.PreviewImage()
                         pbxMain.Invalidate()
                         b.Dispose()
+                        dashPen.Dispose()
                         g.Dispose()
                         Exit Sub
                 End Select
@@ -463,6 +467,7 @@ Public Class MainCanvas
                 e.Graphics.DrawRectangle(mousePen, ePoint.X - DragAreaWidth, sPoint.Y - DragAreaWidth, DragAreaWidth * 2 + 1, DragAreaWidth * 2 + 1)
 
                 b.Dispose()
+                mousePen.Dispose()
             End If
 
         End If

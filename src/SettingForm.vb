@@ -48,16 +48,20 @@ Public Class SettingForm
             MsgBox("トリミング比率を選択してください。", vbOKOnly + vbExclamation, MainForm.AppTitle)
             Return
         End If
+        ' Both sizes are read before any field changes, so text that is no number changes nothing.
+        Dim fixedWidth, fixedHeight As Integer
+        If Not Integer.TryParse(tbxFixedWidth.Text, fixedWidth) OrElse Not Integer.TryParse(tbxFixedHeight.Text, fixedHeight) Then
+            MsgBox("サイズには数値を入力してください。", vbOKOnly + vbExclamation, MainForm.AppTitle)
+            Return
+        End If
 
         orgSettings.PhotoSizeSet = SizeSelector1.SelectedSizeSet
         orgSettings.FixedSizeFlag = cbxFixedSize.Checked
         orgSettings.FixedSizeDirection = rdbFixedWidth.Checked
-        ' Non-numeric text makes CInt throw here, after the fields above are already changed and
-        ' before SaveDefault.
-        orgSettings.FixedSizeWidth = CInt(tbxFixedWidth.Text)
-        orgSettings.FixedSizeHeight = CInt(tbxFixedHeight.Text)
+        orgSettings.FixedSizeWidth = fixedWidth
+        orgSettings.FixedSizeHeight = fixedHeight
         SaveDefault(orgSettings) 'デフォルト設定の保存
-        ' Assigning DialogResult closes the modal dialog; the early Return above keeps it open.
+        ' Assigning DialogResult closes the modal dialog; the early Returns above keep it open.
         Me.DialogResult = DialogResult.OK
     End Sub
 

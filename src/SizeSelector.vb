@@ -48,6 +48,7 @@ Public Class SizeSelector
         Dim formSizeAdd = New SizeAddForm
         formSizeAdd.ShowDialog()
         LoadSizeSet(formSizeAdd.txtName.Text)
+        formSizeAdd.Dispose()
     End Sub
 
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
@@ -59,6 +60,7 @@ Public Class SizeSelector
         formSizeEdit.nudWidth.Value = SelectedSizeSet.Width
         formSizeEdit.ShowDialog()
         LoadSizeSet(formSizeEdit.txtName.Text)
+        formSizeEdit.Dispose()
     End Sub
 
     Public Sub LoadSizeSet(Optional ByVal Name As String = "")

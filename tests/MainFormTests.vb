@@ -120,6 +120,20 @@ Public Class MainFormTests
 
     <Test>
     Public Sub RatioChosenInTheDialogDrivesTheCanvasAndIsSaved()
+        ' a size that is no number is refused, and nothing is changed
+        OnDialog(Of SettingForm)(Sub(f)
+                                     OnMessageBox()
+                                     f.SizeSelector1.ListView1.FindItemWithText("スクエア").Selected = True
+                                     f.tbxFixedWidth.Text = "abc"
+                                     Try
+                                         f.btnOK.PerformClick()
+                                     Finally
+                                         f.btnCancel.PerformClick()
+                                     End Try
+                                 End Sub)
+        Form.mnuSettingRatio.PerformClick()
+        Assert.That(Messages, Has.Count.EqualTo(1))
+        Assert.That(Canvas.Settings.PhotoSizeSet.Name, [Is].Not.EqualTo("スクエア"))
         OnDialog(Of SettingForm)(Sub(f)
                                      Dim list As ListView = f.SizeSelector1.ListView1
                                      list.FindItemWithText("スクエア").Selected = True
