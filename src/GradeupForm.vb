@@ -2,17 +2,11 @@ Option Strict Off
 Option Explicit On
 
 Imports System
-Imports System.Environment
 Imports System.Windows.Forms
 
 Imports draritro.cmnlib
-Imports System.Object
 
 Public Class GradeupForm
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
 
 	Private m_registInfo As RegistInfo
 

@@ -3,10 +3,6 @@ Option Explicit On
 
 
 Public Class VersionForm
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
-#Disable Warning BC42105 ' 関数はすべてのコード パスに対して値を返すとは限りません
 
 	Private Sub VersionForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Me.Text = "バージョン情報"
