@@ -1,6 +1,6 @@
 Public Class OptionSettingForm
 
-    Private Sub SettingForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub OptionSettingForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.Text = MainForm.AppTitle & " - オプション設定"
         Try
             Me.cbxFnameIchi.SelectedItem = My.Settings.FnameIchi

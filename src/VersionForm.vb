@@ -13,7 +13,7 @@ Public Class VersionForm
 		Me.cbxCheck.Checked = My.Settings.VersionCheck
 	End Sub
 
-	Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbURL.LinkClicked
+	Private Sub llbURL_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llbURL.LinkClicked
 		' Opens the setting value, not whatever the label shows.
 		System.Diagnostics.Process.Start(My.Settings.URL)
 	End Sub
