@@ -210,16 +210,16 @@ Public Class MainCanvas
                         yChin = e.Location.Y
 
                         clickCond = cmnlib.ClickCondition.ClickNone
-                        Dim auto As Integer
-                        auto = yChin - yHead
+                        Dim headToChin As Integer
+                        headToChin = yChin - yHead
                         ' The frame is sized so that the head-to-chin distance is AutoFace percent
                         ' of its height, with AutoTop percent of that height left above the head.
                         ' Its width keeps the PhotoSize aspect. Example: a head-to-chin distance
                         ' of 160, AutoFace 50, AutoTop 10 and PhotoSize 30x40 give faceSize 320,
                         ' xoffset 120 and voffset 32.
-                        Dim faceSize As Integer = CInt(auto / My.Settings.AutoFace * 100)
+                        Dim faceSize As Integer = CInt(headToChin / My.Settings.AutoFace * 100)
                         Dim xoffset As Integer = CInt(faceSize / _localsettings.PhotoSize.Height * _localsettings.PhotoSize.Width / 2)
-                        Dim voffset As Integer = CInt(auto / My.Settings.AutoFace * My.Settings.AutoTop)
+                        Dim voffset As Integer = CInt(headToChin / My.Settings.AutoFace * My.Settings.AutoTop)
 
                         ' The frame is centred on the x of the first click, and its top sits
                         ' voffset above the head click. These are display coordinates, the same
@@ -326,15 +326,9 @@ Public Class MainCanvas
                     ' With nothing selected, releasing the mouse does nothing.
                     Case cmnlib.DragCondition.DragNone
                     Case Else
-                        ' "矩形範囲の作成（選択）の処理を行う (mdlRegion)
-
+                        ' 矩形範囲の作成（選択）の処理を行う
 
                         pbxMain.Refresh()
-
-                        Dim g As Graphics = pbxMain.CreateGraphics()
-                        Dim dashPen As Pen = New Pen(Color.Navy, 1)
-                        Dim b As SolidBrush = New SolidBrush(Color.FromArgb(&H80, 255, 255, 255))
-                        dashPen.DashStyle = Drawing2D.DashStyle.Dash
 
                         MyBase.GetNewPoints(finalpoint1, finalpoint2)
 
@@ -355,9 +349,6 @@ Public Class MainCanvas
                         cond = cmnlib.DragCondition.DragOK
                         MyBase.PreviewPictureBox.Image = MyBase.PreviewImage()
                         pbxMain.Invalidate()
-                        b.Dispose()
-                        dashPen.Dispose()
-                        g.Dispose()
                         Exit Sub
                 End Select
             End If

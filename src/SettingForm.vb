@@ -1,6 +1,5 @@
 Public Class SettingForm
     Dim orgSettings As Settings 'もともとの設定値
-    Dim ep As New System.Windows.Forms.ErrorProvider
     Dim flgLoaded As Boolean = False
 
     Public Sub New()
